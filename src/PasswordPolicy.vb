@@ -2,7 +2,7 @@ Namespace Passwordstate.PasswordResetPortal
 
     Public Class PasswordPolicy
 
-        ' Element 0 is the PasswordPolicyID; the table has no row where no policy has that ID.
+        ' Element 0 is the PasswordPolicyID of the query string; no row comes back where no policy has it.
         Public Shared Function QueryPasswordPolicy(ByVal PasswordResetPortalArray() As String) As DataTable
             Dim dt As New DataTable
             Using da As New SqliteDataAdapter("SELECT PolicyName, PolicyDescription, MinimumLowerCaseCharacters, MinimumUpperCaseCharacters, MinimumNumericCharacters, MinimumSymbolCharacters, PreferredPasswordLength, RequiresUpperAndLowerCase, FailedResetMessage FROM PasswordPolicies WHERE PasswordPolicyID = @PasswordPolicyID", ConfigurationManager.ConnectionStrings("PasswordResetPortal").ConnectionString)

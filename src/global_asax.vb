@@ -1,5 +1,5 @@
-' The site's application class: the type that ASP.NET makes of Global.asax, named by the page's
-' designer file.
+' The type that ASP.NET makes of Global.asax, which the page's designer file names. The site ships
+' no Global.asax: the class generated from it would take this same name.
 Namespace ASP
 
     Public Class global_asax

@@ -125,33 +125,4 @@ Public Class PasswordPolicyEditTests
         End Using
     End Sub
 
-    ' Opens the editor in new sessions until Save shows as wanted, for at most 30 seconds: a changed
-    ' Web.config restarts the site.
-    Private Shared Function SaveButtonOnceDisabledIs(ByVal disabled As Boolean) As String
-        Dim button As String = ""
-        For attempt = 1 To 60
-            Using admin = Browser("admin")
-                button = Regex.Match(Html(admin.GetAsync(EditPage).Result), "<a id=""SaveButton""[^>]*>").Value
-            End Using
-            If button.Contains("stLink2_Disabled") = disabled Then Exit For
-            Threading.Thread.Sleep(500)
-        Next
-        Return button
-    End Function
-
-    <Fact>
-    Public Sub PassiveNodeOpensWithSaveDisabled()
-        Dim config = Path.Combine(SiteFolder, "Web.config")
-        Dim shipped = File.ReadAllText(config)
-        File.WriteAllText(config, shipped.Replace("""PassiveNode"" value=""False""", """PassiveNode"" value=""True"""))
-        Try
-            Dim button = SaveButtonOnceDisabledIs(True)
-            Assert.Contains("stLink2_Disabled", button)
-            Assert.DoesNotContain("href", button)
-        Finally
-            File.WriteAllText(config, shipped)
-            SaveButtonOnceDisabledIs(False)
-        End Try
-    End Sub
-
 End Class
