@@ -31,23 +31,23 @@
                     <p>Failed Reset Message<br /><asp:TextBox ID="FailedResetMessage" runat="server" TextMode="MultiLine" Rows="5" Columns="60" /></p>
                 </telerik:RadPageView>
             </telerik:RadMultiPage>
-        <p>
-            <asp:LinkButton ID="SaveButton" runat="server" CssClass="stLink2" Text="Save" />
-            <asp:LinkButton ID="CancelButton" runat="server" CssClass="stLink2" Text="Cancel" CausesValidation="False" />
-        </p>
-        <asp:RequiredFieldValidator ID="RequiredFieldValidator1" runat="server" ControlToValidate="PolicyName" ErrorMessage="Policy Name is required." Display="None" />
-        <asp:RequiredFieldValidator ID="RequiredFieldValidator2" runat="server" ControlToValidate="PolicyDescription" ErrorMessage="Policy Description is required." Display="None" />
-        <asp:RequiredFieldValidator ID="RequiredFieldValidator3" runat="server" ControlToValidate="MinimumLowerCaseCharacters" ErrorMessage="Minimum Lower Case Characters is required." Display="None" />
-        <asp:RequiredFieldValidator ID="RequiredFieldValidator4" runat="server" ControlToValidate="MinimumUpperCaseCharacters" ErrorMessage="Minimum Upper Case Characters is required." Display="None" />
-        <asp:RequiredFieldValidator ID="RequiredFieldValidator5" runat="server" ControlToValidate="MinimumNumericCharacters" ErrorMessage="Minimum Numeric Characters is required." Display="None" />
-        <asp:RequiredFieldValidator ID="RequiredFieldValidator10" runat="server" ControlToValidate="MinimumSymbolCharacters" ErrorMessage="Minimum Symbol Characters is required." Display="None" />
-        <asp:RequiredFieldValidator ID="RequiredFieldValidator6" runat="server" ControlToValidate="PreferredPasswordLength" ErrorMessage="Preferred Password Length is required." Display="None" />
-        <asp:RegularExpressionValidator ID="RegularExpressionValidator1" runat="server" ControlToValidate="MinimumLowerCaseCharacters" ValidationExpression="\d+" ErrorMessage="Minimum Lower Case Characters must be a whole number." Display="None" />
-        <asp:RegularExpressionValidator ID="RegularExpressionValidator2" runat="server" ControlToValidate="MinimumUpperCaseCharacters" ValidationExpression="\d+" ErrorMessage="Minimum Upper Case Characters must be a whole number." Display="None" />
-        <asp:RegularExpressionValidator ID="RegularExpressionValidator3" runat="server" ControlToValidate="MinimumNumericCharacters" ValidationExpression="\d+" ErrorMessage="Minimum Numeric Characters must be a whole number." Display="None" />
-        <asp:RegularExpressionValidator ID="RegularExpressionValidator4" runat="server" ControlToValidate="MinimumSymbolCharacters" ValidationExpression="\d+" ErrorMessage="Minimum Symbol Characters must be a whole number." Display="None" />
-        <asp:RegularExpressionValidator ID="RegularExpressionValidator5" runat="server" ControlToValidate="PreferredPasswordLength" ValidationExpression="\d+" ErrorMessage="Preferred Password Length must be a whole number." Display="None" />
-        <asp:ValidationSummary ID="ValidationSummary1" runat="server" />
+            <p>
+                <asp:LinkButton ID="SaveButton" runat="server" CssClass="stLink2" Text="Save" />
+                <asp:LinkButton ID="CancelButton" runat="server" CssClass="stLink2" Text="Cancel" CausesValidation="False" />
+            </p>
+            <asp:RequiredFieldValidator ID="RequiredFieldValidator1" runat="server" ControlToValidate="PolicyName" ErrorMessage="Policy Name is required." Display="None" />
+            <asp:RequiredFieldValidator ID="RequiredFieldValidator2" runat="server" ControlToValidate="PolicyDescription" ErrorMessage="Policy Description is required." Display="None" />
+            <asp:RequiredFieldValidator ID="RequiredFieldValidator3" runat="server" ControlToValidate="MinimumLowerCaseCharacters" ErrorMessage="Minimum Lower Case Characters is required." Display="None" />
+            <asp:RequiredFieldValidator ID="RequiredFieldValidator4" runat="server" ControlToValidate="MinimumUpperCaseCharacters" ErrorMessage="Minimum Upper Case Characters is required." Display="None" />
+            <asp:RequiredFieldValidator ID="RequiredFieldValidator5" runat="server" ControlToValidate="MinimumNumericCharacters" ErrorMessage="Minimum Numeric Characters is required." Display="None" />
+            <asp:RequiredFieldValidator ID="RequiredFieldValidator10" runat="server" ControlToValidate="MinimumSymbolCharacters" ErrorMessage="Minimum Symbol Characters is required." Display="None" />
+            <asp:RequiredFieldValidator ID="RequiredFieldValidator6" runat="server" ControlToValidate="PreferredPasswordLength" ErrorMessage="Preferred Password Length is required." Display="None" />
+            <asp:RegularExpressionValidator ID="RegularExpressionValidator1" runat="server" ControlToValidate="MinimumLowerCaseCharacters" ValidationExpression="\d+" ErrorMessage="Minimum Lower Case Characters must be a whole number." Display="None" />
+            <asp:RegularExpressionValidator ID="RegularExpressionValidator2" runat="server" ControlToValidate="MinimumUpperCaseCharacters" ValidationExpression="\d+" ErrorMessage="Minimum Upper Case Characters must be a whole number." Display="None" />
+            <asp:RegularExpressionValidator ID="RegularExpressionValidator3" runat="server" ControlToValidate="MinimumNumericCharacters" ValidationExpression="\d+" ErrorMessage="Minimum Numeric Characters must be a whole number." Display="None" />
+            <asp:RegularExpressionValidator ID="RegularExpressionValidator4" runat="server" ControlToValidate="MinimumSymbolCharacters" ValidationExpression="\d+" ErrorMessage="Minimum Symbol Characters must be a whole number." Display="None" />
+            <asp:RegularExpressionValidator ID="RegularExpressionValidator5" runat="server" ControlToValidate="PreferredPasswordLength" ValidationExpression="\d+" ErrorMessage="Preferred Password Length must be a whole number." Display="None" />
+            <asp:ValidationSummary ID="ValidationSummary1" runat="server" />
         </telerik:RadAjaxPanel>
     </form>
 </body>
