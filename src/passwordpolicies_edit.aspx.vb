@@ -4,18 +4,18 @@ Partial Class admin_passwordresetportal_passwordpolicies_edit
     Inherits System.Web.UI.Page
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Common.QuerySessionStatus(Page.Request.Url.AbsolutePath)
+
+        If SecurityAdmin.QueryIfSecurityAdminRole("PR Password Policies") = False Then
+            ' Passing True ends the request here, so fields never load and nothing is saved for a
+            ' user without this role.
+            Response.Redirect("/error/nonsecurityadmin.aspx", True)
+        End If
+
         ' Fields load only on first request; on postback the edited values come back from view
         ' state, and reloading here would overwrite them before SaveButton_Click reads them.
         If Page.IsPostBack = False Then
-            Common.QuerySessionStatus(Page.Request.Url.AbsolutePath)
-
             litHead.Text = Environment.NewLine & Common.ReturnCSSStyling()
-
-            If SecurityAdmin.QueryIfSecurityAdminRole("PR Password Policies") = False Then
-                ' Passing True ends the request here, so fields never load for a user without this
-                ' role.
-                Response.Redirect("/error/nonsecurityadmin.aspx", True)
-            End If
 
             PopulateFields()
             

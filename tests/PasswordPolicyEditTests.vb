@@ -20,10 +20,18 @@ Public Class PasswordPolicyEditTests
         {"FailedResetMessage", New String("m"c, 1000)}}
 
     Public Sub New()
-        Dim sqlite = Process.Start("sqlite3", {Path.Combine(SiteFolder, "App_Data", "PasswordResetPortal.db"), ".read '" & Path.Combine(SiteFolder, "App_Data", "schema.sql") & "'"})
-        sqlite.WaitForExit()
-        Assert.Equal(0, sqlite.ExitCode)
+        Sqlite(".read '" & Path.Combine(SiteFolder, "App_Data", "schema.sql") & "'")
     End Sub
+
+    ' Runs sqlite3 on the site's database and returns what it prints.
+    Private Shared Function Sqlite(ByVal command As String) As String
+        Using sqlite3 = Process.Start(New ProcessStartInfo("sqlite3", {Path.Combine(SiteFolder, "App_Data", "PasswordResetPortal.db"), command}) With {.RedirectStandardOutput = True})
+            Dim output = sqlite3.StandardOutput.ReadToEnd()
+            sqlite3.WaitForExit()
+            Assert.Equal(0, sqlite3.ExitCode)
+            Return output
+        End Using
+    End Function
 
     ' A new browser session of a sample user, whose password is its name; it follows no redirect.
     Private Shared Function Browser(ByVal user As String) As HttpClient
@@ -122,6 +130,19 @@ Public Class PasswordPolicyEditTests
             Assert.Equal(HttpStatusCode.Found, answer.StatusCode)
             Assert.Equal("/error/nonsecurityadmin.aspx", answer.Headers.Location.OriginalString)
             Assert.DoesNotContain(SampleValues("PolicyName"), Html(answer))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SavingAfterTheRoleIsTakenAwayGoesToNonSecurityAdminAndStoresNothing()
+        Using admin = Browser("admin")
+            Dim form = Fields(Html(admin.GetAsync(EditPage).Result))
+            Sqlite("DELETE FROM SecurityAdminRoles;")
+            form("__EVENTTARGET") = "SaveButton"
+            form("PolicyName") = "Changed Policy"
+            Dim answer = admin.PostAsync(EditPage, New FormUrlEncodedContent(form)).Result
+            Assert.Equal("/error/nonsecurityadmin.aspx", answer.Headers.Location?.OriginalString)
+            Assert.Equal(SampleValues("PolicyName"), Sqlite("SELECT PolicyName FROM PasswordPolicies;").Trim())
         End Using
     End Sub
 
