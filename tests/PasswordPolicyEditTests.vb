@@ -59,9 +59,11 @@ Public Class PasswordPolicyEditTests
         Return result
     End Function
 
-    ' Opens policy 1 and posts its form back as the named link button does, with the values changed.
-    Private Shared Function PostBack(ByVal client As HttpClient, ByVal target As String, ByVal changes As Dictionary(Of String, String)) As HttpResponseMessage
+    ' Opens policy 1 and posts its form back as the named link button does, with the values changed;
+    ' whatever happens in between runs after the page has opened.
+    Private Shared Function PostBack(ByVal client As HttpClient, ByVal target As String, ByVal changes As Dictionary(Of String, String), Optional ByVal inBetween As Action = Nothing) As HttpResponseMessage
         Dim form = Fields(Html(client.GetAsync(EditPage).Result))
+        inBetween?.Invoke()
         form("__EVENTTARGET") = target
         For Each change In changes
             form(change.Key) = change.Value
@@ -136,11 +138,7 @@ Public Class PasswordPolicyEditTests
     <Fact>
     Public Sub SavingAfterTheRoleIsTakenAwayGoesToNonSecurityAdminAndStoresNothing()
         Using admin = Browser("admin")
-            Dim form = Fields(Html(admin.GetAsync(EditPage).Result))
-            Sqlite("DELETE FROM SecurityAdminRoles;")
-            form("__EVENTTARGET") = "SaveButton"
-            form("PolicyName") = "Changed Policy"
-            Dim answer = admin.PostAsync(EditPage, New FormUrlEncodedContent(form)).Result
+            Dim answer = PostBack(admin, "SaveButton", New Dictionary(Of String, String) From {{"PolicyName", "Changed Policy"}}, Sub() Sqlite("DELETE FROM SecurityAdminRoles;"))
             Assert.Equal("/error/nonsecurityadmin.aspx", answer.Headers.Location?.OriginalString)
             Assert.Equal(SampleValues("PolicyName"), Sqlite("SELECT PolicyName FROM PasswordPolicies;").Trim())
         End Using
