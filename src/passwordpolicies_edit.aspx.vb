@@ -33,9 +33,7 @@ Partial Class admin_passwordresetportal_passwordpolicies_edit
 
     Public Sub PopulateFields()
 
-        Dim ErrorText As String = ""
-
-        Dim dt As New DataTable
+        Dim dt As DataTable
         Dim PasswordResetPortalArray(0) As String
 
         PasswordResetPortalArray(0) = Request.QueryString("PasswordPolicyID")
