@@ -40,7 +40,7 @@ Partial Class admin_passwordresetportal_passwordpolicies_edit
         dt = PasswordResetPortal.PasswordPolicy.QueryPasswordPolicy(PasswordResetPortalArray)
 
         If dt.Rows.Count = 0 Then
-            System.Web.HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString()
+            System.Web.HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & System.Reflection.MethodInfo.GetCurrentMethod.Name
             ' Passing False does not end the request, so dt.Dispose and the rest of Page_Load
             ' still run after this redirect.
             Response.Redirect("/error/recordnotfound.aspx", False)
